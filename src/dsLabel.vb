@@ -1,0 +1,2 @@
+Partial Public Class dsLabel
+End Class

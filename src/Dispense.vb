@@ -47,7 +47,7 @@ Public Class Dispense
 
             Dim row As DataRow = GetFirstRow("SELECT * FROM Patients WHERE PatID = " & cmbPatients.SelectedValue)
             If Not row Is Nothing Then
-                lblPatName = row("LastName") & ", " & row("FirstName") & " " & row("DOB")
+                lblPatName.Text = row("LastName") & ", " & row("FirstName") & " " & row("DOB")
             End If
 
         End If

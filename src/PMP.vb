@@ -12,7 +12,7 @@ Public Class PMP
     Dim intRecordCount As Integer
 
     Private Sub btnOpenPMPFolder_Click(sender As Object, e As EventArgs) Handles btnOpenPMPFolder.Click
-        Dim folderPath As String = "C:\ProgramData\Wellaria\PMPLog"
+        Dim folderPath As String = Path.Combine(DataFolder, "PMPLog")
 
         If Directory.Exists(folderPath) Then
             Process.Start("explorer.exe", folderPath)
@@ -206,7 +206,7 @@ Public Class PMP
         fileContents10 = "TT*" & strReportID & "*" & (intLineCount + 5).ToString() & "~" & vbCrLf
 
         Dim dataToWrite As String = fileContents1 & fileContents2 & fileContents3 & tempStr1 & fileContents9 & fileContents10
-        Dim filePath As String = "C:\ProgramData\Wellaria\PMPLog\" & fileName
+        Dim filePath As String = Path.Combine(DataFolder, "PMPLog", fileName)
 
         Try
             File.WriteAllText(filePath, dataToWrite)
@@ -246,8 +246,8 @@ Public Class PMP
     End Sub
 
     Private Function SendFileSFTP(fileName As String) As Boolean
-        Dim exePath As String = "C:\ProgramData\Wellaria\"
-        Dim directoryPath As String = "C:\ProgramData\Wellaria\PMPLog\"
+        Dim exePath As String = DataFolder
+        Dim directoryPath As String = Path.Combine(DataFolder, "PMPLog")
         Dim strState As String = GetSingleField("SELECT State FROM Clinic")
         Dim username As String, password As String, host As String
         Dim psCommand As String
@@ -544,7 +544,7 @@ Public Class PMP
 
         Dim fileName As String = ReportID & ".dat"
 
-        Dim filePath As String = "C:\ProgramData\Wellaria\PMPLog\" & fileName
+        Dim filePath As String = Path.Combine(DataFolder, "PMPLog", fileName)
 
         Try
             File.WriteAllText(filePath, FileContents11)

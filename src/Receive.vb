@@ -51,17 +51,17 @@ Public Class Receive
         ' "45678" give "01245678.htm".
         InvoiceDB$ = ClinicCustNo$ & txtInvoice.Text & ".htm"
 
-        LocalFile$ = "C:\ProgramData\Orders\" & InvoiceDB$
+        LocalFile$ = Path.Combine(DataFolder, "Orders", InvoiceDB$)
         User$ = "anonymous"
 
         'Download daily invoice
-        Dim FilePath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "Wellaria\Orders", InvoiceDB$)
+        Dim FilePath As String = Path.Combine(DataFolder, "Orders", InvoiceDB$)
         ' This path is passed to the import as the SQLite database file.
-        Dim DataFilePath As String = CommonFunctions.ReadTextFromFile2("C:\ProgramData\Wellaria\DataFilePath.txt")
+        Dim DataFilePath As String = CommonFunctions.ReadTextFromFile2(Path.Combine(DataFolder, "DataFilePath.txt"))
 
         Dim Msg$
         ' When receiving from a local file, the download is skipped, so the file must already be
-        ' at FilePath under CommonApplicationData\Wellaria\Orders.
+        ' at FilePath in the data folder's Orders folder.
         If chkLocal.Checked = False Then
             Msg$ = DownloadFileFromFTP(FTPServer$, InvoiceDB$, FilePath, User$, Pwd$)
             If Msg = "OK" Then

@@ -96,7 +96,7 @@ Public Class Reports
                 WHERE 
                     Qty > 0"
         'Check that records existt
-        Dim firstRslt As String = CommonFunctions.GetFirstRow(sql)
+        Dim firstRslt As DataRow = CommonFunctions.GetFirstRow(sql)
         ' Nothing means the query found no rows, so the folder prompt is skipped.
         If firstRslt Is Nothing Then
             lblMsg.Visible = False
@@ -142,7 +142,7 @@ Public Class Reports
                     Inventory ON VoidLog.DrugBarcode = Inventory.Barcode INNER JOIN
                     Patients ON VoidLog.Patient = Patients.PatID"
         'Check that records exist
-        Dim firstRslt As String = CommonFunctions.GetFirstRow(sql)
+        Dim firstRslt As DataRow = CommonFunctions.GetFirstRow(sql)
         If firstRslt Is Nothing Then
             lblMsg.Visible = False
             MsgBox("There are no records in the Void Log.", , "NO RECORDS FOUND")

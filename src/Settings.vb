@@ -1,0 +1,38 @@
+Imports System.Data.SQLite
+
+''' <summary>
+''' Shows and saves the one row of Clinic, Settings and FTPInfo that every other screen reads.
+''' </summary>
+Public Class Settings
+
+    Private ReadOnly adapters As New Dictionary(Of String, SQLiteDataAdapter)
+
+    Private Sub Settings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        LoadTable("Clinic", dgvClinic)
+        LoadTable("Settings", dgvSettings)
+        LoadTable("FTPInfo", dgvFTPInfo)
+    End Sub
+
+    ''' <summary>
+    ''' Creates the table's row when it is empty, then shows it in the grid.
+    ''' </summary>
+    Private Sub LoadTable(tableName As String, grid As DataGridView)
+        If Lookup("COUNT(*)", tableName, "") = 0 Then ActionQuery("INSERT INTO " & tableName & " DEFAULT VALUES", 300)
+        Dim adapter As New SQLiteDataAdapter("SELECT * FROM " & tableName & " LIMIT 1", GlobalConnectionString)
+        Dim builder As New SQLiteCommandBuilder(adapter)
+        Dim table As New DataTable()
+        adapter.Fill(table)
+        adapters(tableName) = adapter
+        grid.DataSource = table
+        grid.Columns(0).ReadOnly = True
+    End Sub
+
+    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+        Validate()
+        adapters("Clinic").Update(DirectCast(dgvClinic.DataSource, DataTable))
+        adapters("Settings").Update(DirectCast(dgvSettings.DataSource, DataTable))
+        adapters("FTPInfo").Update(DirectCast(dgvFTPInfo.DataSource, DataTable))
+        Me.Close()
+    End Sub
+
+End Class

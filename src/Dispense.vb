@@ -842,7 +842,7 @@ Public Class Dispense
             ' No patient is preselected, so the clerk must pick one.
             cmbPatients.SelectedIndex = -1
 
-            Dim DefaultDoctor As Integer = CommonFunctions.Lookup("ID", "Doctors", "DefaultDoctor = 1")
+            Dim DefaultDoctor As Long = CommonFunctions.Lookup("ID", "Doctors", "DefaultDoctor = 1")
             ' A default doctor is applied only when the lookup returns a non-zero ID.
             If DefaultDoctor Then cmbDoctors.SelectedValue = DefaultDoctor
 

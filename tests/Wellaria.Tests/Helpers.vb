@@ -58,6 +58,10 @@ Public Class TestDb
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' Forms a failed test left open are closed, answering Yes to a cart's question.
+        For Each form In Application.OpenForms.Cast(Of Form).ToList()
+            Answer(Sub() form.Close(), Click("Yes"))
+        Next
         SQLiteConnection.ClearAllPools()
         If previous Is Nothing Then File.Delete(pointer) Else File.WriteAllText(pointer, previous)
         Directory.Delete(Folder, True)

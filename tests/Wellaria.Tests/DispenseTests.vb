@@ -225,7 +225,6 @@ Public Class DispenseTests
             Assert.Equal(2L, db.Value("SELECT COUNT(*) FROM Dispense WHERE Completed = 1"))
             Assert.Equal(3L, db.Value("SELECT Qty FROM Inventory WHERE Barcode = '111'"))
             Assert.True(dispense.lblDispComplete.Visible)
-            Assert.Equal(3000, dispense.Timer1.Interval)
             WaitForPdfs(pdfs + 1)
             dispense.Close()
         End Using

@@ -79,10 +79,13 @@ Public Class PmpTests
     End Sub
 
     <Fact>
-    Public Sub Job16_SubmitPmp_ReportsMissingSftpInfoAndAFailedSend()
+    Public Sub Job16_SubmitPmp_ReportsNoDefaultDoctorMissingSftpInfoAndAFailedSend()
         Using db = Seeded("NV")
-            db.Exec("DELETE FROM FTPInfo")
+            db.Exec("UPDATE Doctors SET DefaultDoctor = 0")
             Dim pmp = Opened()
+            Assert.StartsWith("At least one default doctor is required.", Answer(Sub() pmp.btnSubmit.PerformClick(), Click("OK")).Single())
+            db.Exec("UPDATE Doctors SET DefaultDoctor = 1")
+            db.Exec("DELETE FROM FTPInfo")
             Assert.Equal({"SFTP login information missing!", "Error sending file. Please check the log for details."},
                          Answer(Sub() pmp.btnSubmit.PerformClick(), Click("OK"), Click("OK")))
             db.Exec("INSERT INTO FTPInfo (PMP_FTP_Server, PMP_FTP_Username, PMP_FTP_Password) VALUES ('127.0.0.1', 'pmpuser', 'wrong')")

@@ -5,7 +5,7 @@ Imports System.Data.SQLite
 ''' </summary>
 Public Class Settings
 
-    Private ReadOnly adapters As New Dictionary(Of String, SQLiteDataAdapter)
+    Private ReadOnly adapters As New Dictionary(Of DataGridView, SQLiteDataAdapter)
 
     Private Sub Settings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LoadTable("Clinic", dgvClinic)
@@ -22,16 +22,16 @@ Public Class Settings
         Dim builder As New SQLiteCommandBuilder(adapter)
         Dim table As New DataTable()
         adapter.Fill(table)
-        adapters(tableName) = adapter
+        adapters(grid) = adapter
         grid.DataSource = table
         grid.Columns(0).ReadOnly = True
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         Validate()
-        adapters("Clinic").Update(DirectCast(dgvClinic.DataSource, DataTable))
-        adapters("Settings").Update(DirectCast(dgvSettings.DataSource, DataTable))
-        adapters("FTPInfo").Update(DirectCast(dgvFTPInfo.DataSource, DataTable))
+        For Each gridAndAdapter In adapters
+            gridAndAdapter.Value.Update(DirectCast(gridAndAdapter.Key.DataSource, DataTable))
+        Next
         Me.Close()
     End Sub
 

@@ -30,6 +30,8 @@ Public Class Settings
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         Validate()
         For Each gridAndAdapter In adapters
+            ' Typed values stay a pending edit of the bound row, which Update skips, until it ends.
+            BindingContext(gridAndAdapter.Key.DataSource).EndCurrentEdit()
             gridAndAdapter.Value.Update(DirectCast(gridAndAdapter.Key.DataSource, DataTable))
         Next
         Me.Close()

@@ -59,11 +59,10 @@ Public Class StartAndSetupTests
         Using db As New TestDb()
             Dim settings As New Settings
             settings.Show()
-            Dim clinic = DirectCast(settings.dgvClinic.DataSource, DataTable).Rows(0)
-            clinic("CustID") = 45
-            clinic("State") = "MD"
-            DirectCast(settings.dgvSettings.DataSource, DataTable).Rows(0)("LabelPrinter") = "Wellaria-PDF"
-            DirectCast(settings.dgvFTPInfo.DataSource, DataTable).Rows(0)("PMP_FTP_Username") = "pmpuser"
+            TypeInto(settings.dgvClinic, "CustID", "45")
+            TypeInto(settings.dgvClinic, "State", "MD")
+            TypeInto(settings.dgvSettings, "LabelPrinter", "Wellaria-PDF")
+            TypeInto(settings.dgvFTPInfo, "PMP_FTP_Username", "pmpuser")
             settings.btnSave.PerformClick()
 
             Assert.Equal(45L, Lookup("CustID", "Clinic", ""))
@@ -76,6 +75,16 @@ Public Class StartAndSetupTests
             Assert.Empty(Answer(Sub() menu.Show()))
             menu.Close()
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Types into the grid's first row as a user does: the cell's edit ends, the row's stays open.
+    ''' </summary>
+    Private Sub TypeInto(grid As DataGridView, column As String, text As String)
+        grid.CurrentCell = grid.Rows(0).Cells(column)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = text
+        grid.EndEdit()
     End Sub
 
     <Fact>
@@ -111,6 +120,25 @@ Public Class StartAndSetupTests
             Assert.Equal(2L, db.Value("SELECT COUNT(*) FROM Patients"))
             Assert.Equal(0L, db.Value("SELECT COUNT(*) FROM Inventory"))
             Assert.Equal(0L, db.Value("SELECT COUNT(*) FROM Dispense"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Job04_ImportFromOlderVersion_BadDataFileIsReportedAndChangesNothing()
+        Using db As New TestDb()
+            db.Seed()
+            Dim import As New ImportUtil
+            import.Show()
+            import.txtDataFile.Text = Path.Combine(db.Folder, "no-tables.db")
+            Dim said = Answer(Sub() import.btnImport.PerformClick(), Click("OK"))
+
+            Assert.Equal(1, said.Count)
+            Assert.StartsWith("Error: ", said(0))
+            Assert.Contains("no such table: older.Clinic", said(0))
+            Assert.False(import.IsDisposed)
+            Assert.Equal(12L, Lookup("CustID", "Clinic", ""))
+            Assert.Equal("pmpuser", Lookup("PMP_FTP_Username", "FTPInfo", ""))
+            import.Close()
         End Using
     End Sub
 

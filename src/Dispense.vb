@@ -43,6 +43,9 @@ Public Class Dispense
 
     Private Sub cmbPatients_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbPatients.KeyPress
 
+        ' An unknown barcode's Enter can reach here with no patient selected.
+        If cmbPatients.SelectedValue Is Nothing Then Exit Sub
+
         If e.KeyChar = Convert.ToChar(13) Or e.KeyChar = Convert.ToChar(9) Then
 
             Dim row As DataRow = GetFirstRow("SELECT * FROM Patients WHERE PatID = " & cmbPatients.SelectedValue)

@@ -81,10 +81,23 @@ Public Class DispenseTests
             Raise(dispense, "cmbPatients_KeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal(3L, dispense.cmbPatients.SelectedValue)
             Assert.Equal("Smith, Ann 1980-01-02", dispense.lblPatName.Text)
+            dispense.Close()
+        End Using
+    End Sub
 
-            dispense.cmbPatients.Text = "NOBODY"
-            Assert.Equal({"No matching patient found for the scanned barcode."},
-                         Answer(Sub() Raise(dispense, "cmbPatients_KeyDown", New KeyEventArgs(Keys.Enter)), Click("OK")))
+    <Fact>
+    Public Sub Job09_PickPatient_UnknownBarcodeIsRefusedAndSelectsNoOne()
+        Using db As New TestDb()
+            db.Seed()
+            Dim dispense = LoggedIn()
+            dispense.cmbPatients.Text = "P999"
+            ' Under Mono the Enter that KeyDown handles still reaches KeyPress.
+            Dim said = Answer(Sub()
+                                  Raise(dispense, "cmbPatients_KeyDown", New KeyEventArgs(Keys.Enter))
+                                  Raise(dispense, "cmbPatients_KeyPress", New KeyPressEventArgs(ChrW(13)))
+                              End Sub, Click("OK"))
+            Assert.Equal({"No matching patient found for the scanned barcode."}, said)
+            Assert.Null(dispense.cmbPatients.SelectedValue)
             dispense.Close()
         End Using
     End Sub

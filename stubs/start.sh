@@ -5,6 +5,7 @@
 #     with the MD folder "upload" and /wld-ingest-691648844592/prod/asap/<user>/<state> folders
 #   - a CUPS-PDF printer queue "$PRINTER", also the default printer (PDFs land in ~/PDF)
 #   - pscp.exe in the data folder (Debian's pscp) and explorer.exe on PATH (stubs/tools)
+#   - the addresses PMP.vb opens, as links to the browser stand-in under stubs/tools (on PATH)
 # Settings that point Wellaria at them: FTPInfo.BRP_FTP_Server = ftp://127.0.0.1:2121,
 # FTPInfo.PMP_FTP_Server = 127.0.0.1 with the PMP user and password, Settings.LabelPrinter = $PRINTER.
 set -e
@@ -53,6 +54,12 @@ lpadmin -d "$PRINTER"
 
 # pscp.exe and explorer.exe
 cp "$here/tools/pscp.exe" "$DATA_FOLDER/pscp.exe"
-chmod +x "$DATA_FOLDER/pscp.exe" "$here/tools/explorer.exe"
+chmod +x "$DATA_FOLDER/pscp.exe" "$here/tools/explorer.exe" "$here/tools/browser"
+
+# Browser: Mono's Process.Start(url) runs a program named by the address, found on PATH
+for url in https://pmpclearinghouse.net/users/sign_in https://rxgovmd.oneleap.io; do
+  mkdir -p "$here/tools/$(dirname "$url")"
+  ln -sf "$here/tools/browser" "$here/tools/$url"
+done
 for i in $(seq 20); do (exec 3<>/dev/tcp/127.0.0.1/2121) 2>/dev/null && break; sleep 0.5; done
 echo "stand-ins up: ftp://127.0.0.1:2121 ($INVOICE_DIR), sftp 127.0.0.1:22/17730 ($PMP_USER), printer $PRINTER"

@@ -126,10 +126,13 @@ Public Class PmpTests
     End Sub
 
     <Fact>
-    Public Sub Job19_PmpFolderAndSftpLog()
+    Public Sub Job19_PmpFolderWebsiteAndSftpLog()
         Using db = Seeded("NV")
             Dim pmp = Opened()
             Assert.Empty(Answer(Sub() pmp.btnOpenPMPFolder.PerformClick()))
+            Assert.Empty(Answer(Sub() pmp.btnPMPCHLink.PerformClick()))
+            db.Exec("UPDATE Clinic SET State = 'MD'")
+            Assert.Empty(Answer(Sub() pmp.btnPMPCHLink.PerformClick()))
             pmp.chkShowSFTPLog.Checked = True
             Assert.True(pmp.txtSFTPLog.Visible)
             pmp.chkShowSFTPLog.Checked = False

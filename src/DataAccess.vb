@@ -2,6 +2,7 @@ Imports System.Data.SQLite
 
 Public Class DataAccess
     Dim selectedTableName As String
+    Dim editedRowKey As Object
 
     Private Shared Function QuoteIdentifier(ByVal name As String) As String
         ' Table and column names cannot be passed as parameters, so they are wrapped in double
@@ -21,6 +22,7 @@ Public Class DataAccess
                 ' The grid is bound to an in-memory copy. The connection closes at End Using, so
                 ' edits reach the database only through CellEndEdit.
                 dgvData.DataSource = dataTable
+                selectedTableName = tableName
 
 
                 dgvData.ReadOnly = False ' Allow editing for all columns
@@ -55,8 +57,12 @@ Public Class DataAccess
     End Sub
 
     Private Sub cmbTables_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTables.SelectedIndexChanged
-        selectedTableName = cmbTables.SelectedItem.ToString()
-        FillDataTable(selectedTableName)
+        FillDataTable(cmbTables.SelectedItem.ToString())
+    End Sub
+
+    Private Sub dgvData_CellBeginEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvData.CellBeginEdit
+        ' The key before the edit, which still finds the row when the key cell itself is edited.
+        editedRowKey = dgvData.Rows(e.RowIndex).Cells(0).Value
     End Sub
 
     ''' <summary>
@@ -76,8 +82,8 @@ Public Class DataAccess
         ' Get the new value of the edited cell
         Dim newValue As Object = dgvData.Rows(rowIndex).Cells(colIndex).Value
 
-        ' Get the primary key value of the edited row
-        Dim primaryKeyValue As Object = dgvData.Rows(rowIndex).Cells(0).Value ' Assuming the primary key is in the first column. Add the HEADERTEXT to avoid XLSX file issues with the first column name.
+        ' Get the primary key value of the edited row, as it was before the edit
+        Dim primaryKeyValue As Object = editedRowKey ' Assuming the primary key is in the first column. Add the HEADERTEXT to avoid XLSX file issues with the first column name.
 
         ' Get the column name of the edited cell
         Dim columnName As String = dgvData.Columns(colIndex).Name

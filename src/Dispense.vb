@@ -326,6 +326,7 @@ Public Class Dispense
             End Using
         Catch ex As Exception
             MessageBox.Show("An error occurred (AddToCart): " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
 
         FillCartDGV()
@@ -693,6 +694,8 @@ Public Class Dispense
                                                    e.HasMorePages = False
                                                End Sub
                 printDoc.Print()
+                printDoc.Dispose()
+                labelImage.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show($"An error occurred (PrintReport): {ex.Message}", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -710,6 +713,8 @@ Public Class Dispense
                                                    e.HasMorePages = False
                                                End Sub
                 printDoc.Print()
+                printDoc.Dispose()
+                receiptImage.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show($"An error occurred (PrintReport): {ex.Message}", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -729,9 +734,8 @@ Public Class Dispense
 
                     Dim renderBytes As Byte() = localReport.Render("Image", deviceInfo)
                     If renderBytes IsNot Nothing AndAlso renderBytes.Length > 0 Then
-                        Using ms As New MemoryStream(renderBytes)
-                            Return Image.FromStream(ms)
-                        End Using
+                        ' GDI+ reads the image from its stream while the image lives, so the stream stays open.
+                        Return Image.FromStream(New MemoryStream(renderBytes))
                     Else
                         MessageBox.Show("An error occurred (RenderReportToImage): The report bytes are empty.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Return Nothing
@@ -765,9 +769,8 @@ Public Class Dispense
 
                     Dim renderBytes As Byte() = localReport.Render("Image", deviceInfo)
                     If renderBytes IsNot Nothing AndAlso renderBytes.Length > 0 Then
-                        Using ms As New MemoryStream(renderBytes)
-                            Return Image.FromStream(ms)
-                        End Using
+                        ' GDI+ reads the image from its stream while the image lives, so the stream stays open.
+                        Return Image.FromStream(New MemoryStream(renderBytes))
                     Else
                         MessageBox.Show("An error occurred (RenderReportToImage): The report bytes are empty.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Return Nothing

@@ -19,7 +19,8 @@ Public Class FormTables
     Private Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         ' Header clicks give row index -1 and are ignored.
         If e.ColumnIndex = DataGridView1.Columns("BtnCol").Index AndAlso e.RowIndex >= 0 Then
-            Dim Table As String = CStr(DataGridView1.Rows(e.RowIndex).Cells(DataGridView1.Columns("name").Index).Value)
+            ' An index's or trigger's row shows the rows of the table it belongs to.
+            Dim Table As String = CStr(DataGridView1.Rows(e.RowIndex).Cells(DataGridView1.Columns("tbl_name").Index).Value)
             ' Double any quote in the name and wrap it in quotes so SQLite reads it as one
             ' identifier, even with spaces or quotes.
             Dim DT1 = CommonFunctions.GetDataTable("SELECT * FROM """ & Replace(Table, """", """""") & """")

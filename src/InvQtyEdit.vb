@@ -50,6 +50,7 @@ Public Class InvQtyEdit
             row.Cells("Size").ReadOnly = True
             row.Cells("LotNumber").ReadOnly = True
             row.Cells("ExpDate").ReadOnly = True
+            row.Cells("OrderNumber").ReadOnly = True
             row.Cells("QtyReceived").ReadOnly = True
         Next
     End Sub

@@ -174,12 +174,12 @@ Public Class PMP
                     ' Format Records variables and build data string
                     Dim thisDispenseDate As DateTime = CDate(reader2("DispenseDate"))
                     Dim formattedDate As String = thisDispenseDate.ToString("yyyyMMdd", CultureInfo.InvariantCulture)
-                    Dim repPhone As String = reader2("Phone")
+                    Dim repPhone As String = nz(reader2("Phone"))
                     ' Remove "-" and "(" and ")" characters from the patient's phone number
                     repPhone = Replace(Replace(Replace(Replace(repPhone, "-", ""), "(", ""), ")", ""), " ", "")
 
-                    fileContents4 = "PAT**06*****" & reader2("PatLastName") & "*" & reader2("PatFirstName") & "*" & "*" & "*" & "*" & reader2("PatAddressOne") & "*" & reader2("PatAddressTwo") & "*" & reader2("PatCity") & "*" & reader2("PatState") & "*" & reader2("PatZip") & "*" & repPhone & "*" & Replace(reader2("DOB"), "-", "") & "*" & reader2("Gender") & "*01" & "*" & "*" & "*" & "~" & vbCrLf
-                    fileContents5 = "DSP*00*" & reader2("DispenseID") & "*" & formattedDate & "*0" & "*" & formattedDate & "*" & reader2("RefillNumber") & "*01" & "*" & reader2("NDC") & "*" & reader2("size") & "*" & reader2("DaysSupply") & "*01" & "*01" & "*00" & "*" & "*" & "*01" & "*" & formattedDate & "*" & "*" & "*" & "*" & "*" & "*" & "*" & "*" & Replace(reader2("ICD"), ".", "") & "~" & vbCrLf
+                    fileContents4 = "PAT**06*****" & reader2("PatLastName") & "*" & reader2("PatFirstName") & "*" & "*" & "*" & "*" & reader2("PatAddressOne") & "*" & reader2("PatAddressTwo") & "*" & reader2("PatCity") & "*" & reader2("PatState") & "*" & reader2("PatZip") & "*" & repPhone & "*" & Replace(nz(reader2("DOB")), "-", "") & "*" & reader2("Gender") & "*01" & "*" & "*" & "*" & "~" & vbCrLf
+                    fileContents5 = "DSP*00*" & reader2("DispenseID") & "*" & formattedDate & "*0" & "*" & formattedDate & "*" & reader2("RefillNumber") & "*01" & "*" & reader2("NDC") & "*" & reader2("size") & "*" & reader2("DaysSupply") & "*01" & "*01" & "*00" & "*" & "*" & "*01" & "*" & formattedDate & "*" & "*" & "*" & "*" & "*" & "*" & "*" & "*" & Replace(nz(reader2("ICD")), ".", "") & "~" & vbCrLf
 
 
                     If repType = "4.2A" Then
@@ -217,7 +217,7 @@ Public Class PMP
         Dim success As Boolean = SendFileSFTP(fileName)
 
         If success Then
-            Dim updateSQL As String = "UPDATE Dispense SET PMP_Submitted = 1 , PMP_FileName = '" & Replace(strReportID, "'", "''") & ".dat', PMP_DateSubmitted = '" & Date.Today.ToString("yyyy-MM-dd") & "'WHERE PMP_Submitted = 0 AND PMP = 1 "
+            Dim updateSQL As String = "UPDATE Dispense SET PMP_Submitted = 1 , PMP_FileName = '" & Replace(strReportID, "'", "''") & ".dat', PMP_DateSubmitted = '" & Date.Today.ToString("yyyy-MM-dd") & "'WHERE PMP_Submitted = 0 AND PMP = 1 AND Completed = 1 "
             ActionQuery(updateSQL, 300)
             MsgBox("File sent successfully!", vbInformation)
         Else
@@ -319,10 +319,10 @@ Public Class PMP
         sftpProcess.BeginOutputReadLine()
         sftpProcess.BeginErrorReadLine()
 
-        ' Send input "Y" to handle potential user prompt
+        ' Answer Return to a host key prompt, which abandons a server whose key is not already trusted
         Using inputWriter As StreamWriter = sftpProcess.StandardInput
             If inputWriter.BaseStream.CanWrite Then
-                inputWriter.WriteLine("Y") ' Send "Y" to respond to potential prompt
+                inputWriter.WriteLine() ' Return cancels the connection at an unknown or changed key
             End If
         End Using
 
@@ -348,19 +348,19 @@ Public Class PMP
     Private Sub OutputDataReceived(sender As Object, e As DataReceivedEventArgs)
         ' Append the output to the txtSFTPLog control
         If e.Data IsNot Nothing Then
-            txtSFTPLog.Invoke(Sub()
-                                  txtSFTPLog.AppendText(e.Data & vbCrLf)
-                              End Sub)
+            txtSFTPLog.BeginInvoke(Sub()
+                                       txtSFTPLog.AppendText(e.Data & vbCrLf)
+                                   End Sub)
         End If
     End Sub
 
     Private Sub ErrorDataReceived(sender As Object, e As DataReceivedEventArgs)
         ' Append the error output to the txtSFTPLog control
         If e.Data IsNot Nothing Then
-            txtSFTPLog.Invoke(Sub()
-                                  txtSFTPLog.AppendText(e.Data & vbCrLf)
+            txtSFTPLog.BeginInvoke(Sub()
+                                       txtSFTPLog.AppendText(e.Data & vbCrLf)
 
-                              End Sub)
+                                   End Sub)
         End If
     End Sub
 
@@ -470,12 +470,14 @@ Public Class PMP
         'Easy to fix the 4.2 file layout (4 fields for zero report)
         'Danger would be the clinic sending both a physical prescription stack and e-prescribing file, and it getting double submitted
 
-        Dim previousFileDate As Date = Date.Parse(GetSingleField("SELECT PMP_DateSubmitted FROM Dispense ORDER BY PMP_DateSubmitted DESC"))
+        ' With no earlier submission the report covers today alone.
+        Dim previousSubmitted As String = GetSingleField("SELECT PMP_DateSubmitted FROM Dispense ORDER BY PMP_DateSubmitted DESC")
+        Dim previousFileDate As Date = If(previousSubmitted = "", Date.Today.AddDays(-1), Date.Parse(previousSubmitted))
         Dim RecordStart As String = previousFileDate.AddDays(1).ToString("yyyyMMdd")
         Dim todayDate As Date = Date.Now
         Dim RecordEnd As String = todayDate.ToString("yyyyMMdd")
 
-        If RecordEnd <= RecordStart Then
+        If previousSubmitted <> "" AndAlso RecordEnd <= RecordStart Then
             Dim Response = MsgBox("You already submitted a PMP report today. No need to submit a Zero Report." &
                               vbNewLine & vbNewLine &
                               "Would you like to send it anyways?", vbYesNo, "NOT REQUIRED")
@@ -512,7 +514,7 @@ Public Class PMP
         Dim repType As String
         If state = "CA" Or state = "FL" Then
             repType = "4.2B"
-        ElseIf state = "NV" Then
+        ElseIf state = "NV" Or state = "MD" Then
             repType = "4.2A"
         Else
             repType = "4.2B"

@@ -2,7 +2,8 @@
 # Starts the stand-ins for the outside servers and devices Wellaria uses, on 127.0.0.1 only:
 #   - FTP server for invoices (pyftpdlib, anonymous, port 2121) serving $INVOICE_DIR
 #   - SFTP server for PMP files (openssh-server, ports 22 and 17730), user $PMP_USER / $PMP_PASSWORD,
-#     with the MD folder "upload" and /wld-ingest-691648844592/prod/asap/<user>/<state> folders
+#     with the MD folder "upload" and /wld-ingest-691648844592/prod/asap/<user>/<state> folders,
+#     its host key trusted in PuTTY's cache (~/.putty/sshhostkeys)
 #   - a CUPS-PDF printer queue "$PRINTER", also the default printer (PDFs land in ~/PDF)
 #   - pscp.exe in the data folder (Debian's pscp) and explorer.exe on PATH (stubs/tools)
 #   - the addresses PMP.vb opens, as links to the browser stand-in under stubs/tools (on PATH)
@@ -45,6 +46,11 @@ Subsystem sftp internal-sftp
 CONF
 [ -f "$STATE/sshd.pid" ] && kill "$(cat "$STATE/sshd.pid")" 2>/dev/null && sleep 1 || true
 /usr/sbin/sshd -f "$STATE/sshd_config"
+# PMP.vb's pscp refuses a server whose key PuTTY's cache doesn't hold, so the key made above is
+# put there once, as an admin does after checking a server's fingerprint.
+for port in 22 17730; do
+  echo y | pscp -sftp -P $port -l "$PMP_USER" -pw "$PMP_PASSWORD" -ls 127.0.0.1:/ >/dev/null 2>&1 || true
+done
 
 # Printer
 pgrep -x cupsd >/dev/null || cupsd

@@ -39,6 +39,9 @@ Public Class PmpTests
     <Fact>
     Public Sub Job16_SubmitPmp_SendsTheLoggedFileAndMarksRecordsSubmitted()
         Using db = Seeded("NV")
+            db.Exec("UPDATE Patients SET Phone = NULL, DOB = NULL")
+            db.Exec("UPDATE Dispense SET ICD = NULL")
+            db.Exec("INSERT INTO Dispense (DispenseDate, DoctorID, ClerkID, PatientID, Barcode, PMP, Completed) VALUES (date('now'), 1, 7, 3, '111', 1, 0)")
             Dim pmp = Opened()
             Assert.Equal({"File sent successfully!"}, Answer(Sub() pmp.btnSubmit.PerformClick(), Click("OK")))
             Dim logged = NewestLogFile()
@@ -52,6 +55,7 @@ Public Class PmpTests
             Assert.Equal("TP*12~", lines(13))
             Assert.Equal("TT*" & Path.GetFileNameWithoutExtension(fileName) & "*15~", lines(14))
             Assert.Equal(2L, db.Value("SELECT COUNT(*) FROM Dispense WHERE PMP_Submitted = 1 AND PMP_FileName = '" & fileName & "' AND PMP_DateSubmitted = date('now', 'localtime')"))
+            Assert.Equal(0L, db.Value("SELECT PMP_Submitted FROM Dispense WHERE Completed = 0"))
             Assert.Equal(0, pmp.dgvUnsubmitted.Rows.Count)
             pmp.Close()
         End Using
@@ -90,6 +94,11 @@ Public Class PmpTests
                          Answer(Sub() pmp.btnSubmit.PerformClick(), Click("OK"), Click("OK")))
             db.Exec("INSERT INTO FTPInfo (PMP_FTP_Server, PMP_FTP_Username, PMP_FTP_Password) VALUES ('127.0.0.1', 'pmpuser', 'wrong')")
             Assert.Equal({"Error sending file. Please check the log for details."}, Answer(Sub() pmp.btnSubmit.PerformClick(), Click("OK")))
+            ' A server whose key PuTTY's cache does not hold (an empty cache folder) is refused.
+            db.Exec("UPDATE FTPInfo SET PMP_FTP_Password = 'pmppass'")
+            Environment.SetEnvironmentVariable("PUTTYDIR", db.Folder)
+            Assert.Equal({"Error sending file. Please check the log for details."}, Answer(Sub() pmp.btnSubmit.PerformClick(), Click("OK")))
+            Environment.SetEnvironmentVariable("PUTTYDIR", Nothing)
             Assert.Equal(2L, db.Value("SELECT COUNT(*) FROM Dispense WHERE PMP_Submitted = 0"))
             pmp.Close()
         End Using
@@ -108,6 +117,12 @@ Public Class PmpTests
             Assert.Equal("PAT*******REPORT*ZERO************~", lines(3))
             Assert.Equal("IS*7755550100*Test Clinic*#" & Date.Today.AddDays(-2).ToString("yyyyMMdd") & "#-#" & Date.Today.ToString("yyyyMMdd") & "#~", lines(1))
             Assert.Equal(File.ReadAllText(logged), File.ReadAllText(WebFolder & "NV/" & Path.GetFileName(logged)))
+
+            ' A clinic that has never submitted reports today alone.
+            db.Exec("DELETE FROM Dispense")
+            Answer(Sub() pmp.btnSubmit.PerformClick(), Click("Yes"), Click("OK"))
+            Dim today = Date.Today.ToString("yyyyMMdd")
+            Assert.Equal("IS*7755550100*Test Clinic*#" & today & "#-#" & today & "#~", File.ReadAllLines(NewestLogFile())(1))
             pmp.Close()
         End Using
     End Sub

@@ -90,10 +90,15 @@ Public Class ReportsAndDataTests
             Dim screen As New DataAccess
             screen.Show()
             screen.cmbTables.SelectedItem = "Doctors"
-            Assert.Equal("House", screen.dgvData.Rows(0).Cells("LastName").Value)
-            screen.dgvData.Rows(0).Cells("DEA").Value = "ZZ9999999"
-            Raise(screen, "dgvData_CellEndEdit", New DataGridViewCellEventArgs(screen.dgvData.Columns("DEA").Index, 0))
-            Assert.Equal("ZZ9999999", Lookup("DEA", "Doctors", "ID = 1"))
+            Dim grid = screen.dgvData
+            Assert.Equal("House", grid.Rows(0).Cells("LastName").Value)
+            For Each edit In {("DEA", "ZZ9999999"), ("ID", "5")}
+                grid.CurrentCell = grid.Rows(0).Cells(edit.Item1)
+                grid.BeginEdit(True)
+                grid.EditingControl.Text = edit.Item2
+                grid.EndEdit()
+            Next
+            Assert.Equal("ZZ9999999", Lookup("DEA", "Doctors", "ID = 5"))
             screen.Close()
         End Using
     End Sub
@@ -109,6 +114,11 @@ Public Class ReportsAndDataTests
             Assert.Equal(11, grid.Rows.Cast(Of DataGridViewRow)().Count(Function(r) r.Cells("type").Value = "table"))
             Dim sigs = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells("name").Value = "Sigs").Index
             Raise(screen, "DataGridView1_CellClick", New DataGridViewCellEventArgs(grid.Columns("BtnCol").Index, sigs))
+            Assert.Equal("BID", screen.DataGridView2.Rows(0).Cells("SigCode").Value)
+            ' An index's row shows the rows of its table.
+            Dim index = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells("type").Value = "index").Index
+            screen.DataGridView2.DataSource = Nothing
+            Raise(screen, "DataGridView1_CellClick", New DataGridViewCellEventArgs(grid.Columns("BtnCol").Index, index))
             Assert.Equal("BID", screen.DataGridView2.Rows(0).Cells("SigCode").Value)
             screen.Close()
         End Using
@@ -137,7 +147,7 @@ Public Class ReportsAndDataTests
             Raise(screen, "dgvInvItems_CellEndEdit", New DataGridViewCellEventArgs(grid.Columns("Qty").Index, 0))
             Assert.Equal(9L, Lookup("Qty", "Inventory", "Barcode = '111'"))
 
-            Assert.True(grid.Rows(0).Cells("LotNumber").ReadOnly)
+            Assert.True(grid.Rows(0).Cells("LotNumber").ReadOnly AndAlso grid.Rows(0).Cells("OrderNumber").ReadOnly)
             grid.Rows(0).Cells("Size").Value = "60"
             Assert.Equal({"You can only change the Qty field."},
                          Answer(Sub() Raise(screen, "dgvInvItems_CellEndEdit", New DataGridViewCellEventArgs(grid.Columns("Size").Index, 0)), Click("OK")))

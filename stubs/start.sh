@@ -47,7 +47,7 @@ CONF
 [ -f "$STATE/sshd.pid" ] && kill "$(cat "$STATE/sshd.pid")" 2>/dev/null && sleep 1 || true
 /usr/sbin/sshd -f "$STATE/sshd_config"
 # PMP.vb's pscp refuses a server whose key PuTTY's cache doesn't hold, so the key made above is
-# put there once, as an admin does after checking a server's fingerprint.
+# put there at each start, as an admin does once after checking a server's fingerprint.
 for port in 22 17730; do
   echo y | pscp -sftp -P $port -l "$PMP_USER" -pw "$PMP_PASSWORD" -ls 127.0.0.1:/ >/dev/null 2>&1 || true
 done

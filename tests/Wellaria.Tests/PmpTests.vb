@@ -97,8 +97,9 @@ Public Class PmpTests
             ' A server whose key PuTTY's cache does not hold (an empty cache folder) is refused.
             db.Exec("UPDATE FTPInfo SET PMP_FTP_Password = 'pmppass'")
             Environment.SetEnvironmentVariable("PUTTYDIR", db.Folder)
-            Assert.Equal({"Error sending file. Please check the log for details."}, Answer(Sub() pmp.btnSubmit.PerformClick(), Click("OK")))
+            Dim untrusted = Answer(Sub() pmp.btnSubmit.PerformClick(), Click("OK"))
             Environment.SetEnvironmentVariable("PUTTYDIR", Nothing)
+            Assert.Equal({"Error sending file. Please check the log for details."}, untrusted)
             Assert.Equal(2L, db.Value("SELECT COUNT(*) FROM Dispense WHERE PMP_Submitted = 0"))
             pmp.Close()
         End Using

@@ -28,7 +28,7 @@ Public Module CommonFunctions
     ''' </summary>
     Public ReadOnly Property GlobalConnectionString As String
         Get
-            Return "Data Source=" & ReadTextFromFile2(Path.Combine(DataFolder, "DataFilePath.txt")) & ";Version=3;"
+            Return "Data Source=" & ReadTextFromFile(Path.Combine(DataFolder, "DataFilePath.txt")) & ";Version=3;"
         End Get
     End Property
 
@@ -121,7 +121,7 @@ Public Module CommonFunctions
         End Using
     End Function
 
-    Public Function ReadTextFromFile2(filePath As String) As String
+    Public Function ReadTextFromFile(filePath As String) As String
         Return File.ReadAllText(filePath).Trim()
     End Function
 

@@ -7,7 +7,7 @@ Public Class MainMenu
     ''' and opens Setup first while the clinic has no CustID.
     ''' </summary>
     Private Sub MainMenu_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim databasePath As String = ReadTextFromFile2(Path.Combine(DataFolder, "DataFilePath.txt"))
+        Dim databasePath As String = ReadTextFromFile(Path.Combine(DataFolder, "DataFilePath.txt"))
         If Not File.Exists(databasePath) Then
             Dim programFolder As String = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
             ActionQuery(File.ReadAllText(Path.Combine(programFolder, "Schema.sql")), 300)

@@ -57,7 +57,7 @@ Public Class Receive
         'Download daily invoice
         Dim FilePath As String = Path.Combine(DataFolder, "Orders", InvoiceDB$)
         ' This path is passed to the import as the SQLite database file.
-        Dim DataFilePath As String = CommonFunctions.ReadTextFromFile2(Path.Combine(DataFolder, "DataFilePath.txt"))
+        Dim DataFilePath As String = CommonFunctions.ReadTextFromFile(Path.Combine(DataFolder, "DataFilePath.txt"))
 
         Dim Msg$
         ' When receiving from a local file, the download is skipped, so the file must already be

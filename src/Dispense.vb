@@ -35,7 +35,7 @@ Public Class Dispense
 
     Private Sub txtLogin_KeyDown(sender As Object, e As KeyEventArgs) Handles txtLogin.KeyDown
 
-        If e.KeyData = Keys.Enter Or e.KeyData = Keys.Enter Or e.KeyData = Keys.Tab Then
+        If e.KeyData = Keys.Enter Or e.KeyData = Keys.Tab Then
             SendKeys.Send("{TAB}")
         End If
 
@@ -46,7 +46,7 @@ Public Class Dispense
         ' An unknown barcode's Enter can reach here with no patient selected.
         If cmbPatients.SelectedValue Is Nothing Then Exit Sub
 
-        If e.KeyChar = Convert.ToChar(13) Or e.KeyChar = Convert.ToChar(9) Then
+        If e.KeyChar = Convert.ToChar(Keys.Return) Or e.KeyChar = Convert.ToChar(Keys.Tab) Then
 
             Dim row As DataRow = GetFirstRow("SELECT * FROM Patients WHERE PatID = " & cmbPatients.SelectedValue)
             If Not row Is Nothing Then
@@ -125,7 +125,7 @@ Public Class Dispense
     ''' </summary>
     Private Sub txtBarcodeScan_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtBarcodeScan.KeyPress
 
-        If e.KeyChar = Convert.ToChar(13) Then
+        If e.KeyChar = Convert.ToChar(Keys.Return) Then
             ' Scans longer than 13 characters skip every lookup and only show a message.
             If Len(txtBarcodeScan.Text) <= 13 Then
                 Dim lot As String = Lookup("LotNumber", "Inventory", "Barcode = '" & SqlText(txtBarcodeScan.Text) & "'")

@@ -134,10 +134,10 @@ Public Class PMP
             repType = "4.2B"
         End If
 
-        Using conn1 As New SQLiteConnection(GlobalConnectionString)
-            Using cmd9 As New SQLiteCommand(sqlStr1, conn1)
-                conn1.Open()
-                Dim reader As SQLiteDataReader = cmd9.ExecuteReader()
+        Using connection As New SQLiteConnection(GlobalConnectionString)
+            Using clinicCommand As New SQLiteCommand(sqlStr1, connection)
+                connection.Open()
+                Dim reader As SQLiteDataReader = clinicCommand.ExecuteReader()
                 Dim clinicCustID As String = GetSingleField("SELECT CustID FROM Clinic")
                 strReportID = "PHY_" & clinicCustID & "_" & DateTime.Now.ToString("yyyyMMdd", CultureInfo.InvariantCulture) & DateTime.Now.ToString("HHmm")
 
@@ -166,8 +166,8 @@ Public Class PMP
                 reader.Close()
             End Using
 
-            Using cmd10 As New SQLiteCommand(sqlStr2, conn1)
-                Dim reader2 As SQLiteDataReader = cmd10.ExecuteReader()
+            Using dispenseCommand As New SQLiteCommand(sqlStr2, connection)
+                Dim reader2 As SQLiteDataReader = dispenseCommand.ExecuteReader()
                 ' Loop through records
                 While reader2.Read()
 
@@ -487,7 +487,7 @@ Public Class PMP
 
         Dim RecordRangeLine As String = "#" & RecordStart & "#" & "-" & "#" & RecordEnd & "#"
 
-        Dim FileContents12 As String = ""
+        Dim FileContents10 As String = ""
         Dim strTestMode As String = "P"
         If chkTestMode.Checked = True Then
             strTestMode = "T"
@@ -540,16 +540,16 @@ Public Class PMP
         FileContents7 = "CDI*~" & vbCrLf
         FileContents8 = "AIR*~" & vbCrLf
         FileContents9 = "TP*7~" & vbCrLf
-        FileContents12 = "TT*" & ReportID & "*10~"
+        FileContents10 = "TT*" & ReportID & "*10~"
         ' Construct the final file contents
-        Dim FileContents11 As String = FileContents1 & FileContents2 & FileContents3 & FileContents4 & FileContents5 & FileContents6 & FileContents7 & FileContents8 & FileContents9 & FileContents12
+        Dim dataToWrite As String = FileContents1 & FileContents2 & FileContents3 & FileContents4 & FileContents5 & FileContents6 & FileContents7 & FileContents8 & FileContents9 & FileContents10
 
         Dim fileName As String = ReportID & ".dat"
 
         Dim filePath As String = Path.Combine(DataFolder, "PMPLog", fileName)
 
         Try
-            File.WriteAllText(filePath, FileContents11)
+            File.WriteAllText(filePath, dataToWrite)
         Catch ex As Exception
             MessageBox.Show("Error writing data to file: " & ex.Message)
         End Try

@@ -129,6 +129,16 @@ Public Module Dialogs
     End Sub
 
     ''' <summary>
+    ''' Types into the grid's first row as a user does: the cell's edit ends, the row's stays open.
+    ''' </summary>
+    Public Sub TypeInto(grid As DataGridView, column As String, text As String)
+        grid.CurrentCell = grid.Rows(0).Cells(column)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = text
+        grid.EndEdit()
+    End Sub
+
+    ''' <summary>
     ''' Calls a form's private event handler, as its event would.
     ''' </summary>
     Public Sub Raise(form As Form, handler As String, e As EventArgs)

@@ -92,12 +92,8 @@ Public Class ReportsAndDataTests
             screen.cmbTables.SelectedItem = "Doctors"
             Dim grid = screen.dgvData
             Assert.Equal("House", grid.Rows(0).Cells("LastName").Value)
-            For Each edit In {("DEA", "ZZ9999999"), ("ID", "5")}
-                grid.CurrentCell = grid.Rows(0).Cells(edit.Item1)
-                grid.BeginEdit(True)
-                grid.EditingControl.Text = edit.Item2
-                grid.EndEdit()
-            Next
+            TypeInto(grid, "DEA", "ZZ9999999")
+            TypeInto(grid, "ID", "5")
             Assert.Equal("ZZ9999999", Lookup("DEA", "Doctors", "ID = 5"))
             screen.Close()
         End Using

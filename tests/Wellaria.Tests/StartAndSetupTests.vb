@@ -77,16 +77,6 @@ Public Class StartAndSetupTests
         End Using
     End Sub
 
-    ''' <summary>
-    ''' Types into the grid's first row as a user does: the cell's edit ends, the row's stays open.
-    ''' </summary>
-    Private Sub TypeInto(grid As DataGridView, column As String, text As String)
-        grid.CurrentCell = grid.Rows(0).Cells(column)
-        grid.BeginEdit(True)
-        grid.EditingControl.Text = text
-        grid.EndEdit()
-    End Sub
-
     <Fact>
     Public Sub Job04_ImportFromOlderVersion_BringsClinicPatientsAndSftpInfoOnly()
         Using db As New TestDb()

@@ -104,7 +104,9 @@ Public Module CommonFunctions
     End Sub
 
     Public Sub OpenForm(form As Form)
-        form.ShowDialog()
+        Using form
+            form.ShowDialog()
+        End Using
     End Sub
 
     ''' <summary>

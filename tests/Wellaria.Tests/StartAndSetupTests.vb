@@ -25,16 +25,16 @@ Public Class StartAndSetupTests
             Dim menu As New MainMenu
             menu.Show()
             Dim opened As New List(Of String)
-            Dim closed As New List(Of Form)
+            Dim lastScreen As Form = Nothing
             Dim record As Action(Of Form) = Sub(f)
                                                 opened.Add(f.GetType().Name)
-                                                closed.Add(f)
+                                                lastScreen = f
                                                 f.Close()
                                             End Sub
             For Each button In {menu.btnDispense, menu.btnReceive, menu.btnPMP, menu.btnReports, menu.btnSettings, menu.btnDataAccess, menu.btnTables, menu.btnLotNumbers}
                 Answer(Sub() button.PerformClick(), record)
                 ' A closed screen is disposed once its button's click returns.
-                Assert.True(closed.Last().IsDisposed, opened.Last())
+                Assert.True(lastScreen.IsDisposed, opened.Last())
             Next
             Dim ndc As String = Nothing
             Answer(Sub() menu.btnInvQty.PerformClick(), TypeText("00001000101"), Sub(f)
